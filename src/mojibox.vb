@@ -315,6 +315,10 @@ Friend Class mojibox
 		ElseIf dblkaku = 270 Then 
 			dblP2(6, 1) = 0
 			dblP2(6, 2) = -Me.dblXmozi * 10
+		ElseIf dblkaku > 90 And dblkaku < 270 Then
+			' Between them the vector built from Tan points the opposite way, so it is turned round.
+			dblP2(6, 1) = -dblP2(6, 1)
+			dblP2(6, 2) = -dblP2(6, 2)
 		End If
 		
 		dblOx = Microsoft.VisualBasic.Val(hp1(3))

@@ -51,6 +51,7 @@ Public Class JobTests
     <Theory>
     <InlineData("90", "ch 104 42.5 0 150 ""AB文", "106 36.5 94 36.5")>
     <InlineData("-90", "ch 96 57.5 0 -150 ""AB文", "94 63.5 106 63.5")>
+    <InlineData("180", "ch 107.5 54 -150 0 ""AB文", "113.5 56 113.5 44")>
     Sub AngleRotatesAboutThePickedPoint(ByVal angle As String, ByVal text As String, ByVal side As String)
         Dim run As New Harness(Jwc)
         run.Start(Sub(f)
