@@ -84,8 +84,10 @@ Friend Class mojibox
 		End If
 		
 		Command3.BackColor = System.Drawing.ColorTranslator.FromOle(CInt("&H" & Hex(System.Drawing.ColorTranslator.ToOle(CommonDialog1Color.Color))))
+		Combo5.BackColor = Command3.BackColor
 		
 		If Check4.CheckState = System.Windows.Forms.CheckState.Checked Then
+			Combo6.BackColor = Command3.BackColor
 		End If
 		
 	End Sub

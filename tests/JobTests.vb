@@ -141,18 +141,19 @@ Public Class JobTests
 
     <Fact> Sub FillColourIsChosenAndComesBack()
         Dim run As New Harness(Jwc)
-        Dim enabled As Boolean() = Nothing, chosen As Color = Nothing, back As Color = Nothing
+        Dim enabled As Boolean() = Nothing, chosen As Integer() = Nothing, back As Color = Nothing
         run.Start(Sub(f)
                       enabled = {f.Command3.Enabled, False}
                       f.Check2.CheckState = CheckState.Checked
                       enabled(1) = f.Command3.Enabled
+                      f.Check4.CheckState = CheckState.Checked
                       f.CommonDialog1Color.Color = Color.Blue
                       f.Command3.PerformClick()
-                      chosen = f.Command3.BackColor
+                      chosen = {f.Command3.BackColor.ToArgb(), f.Combo5.BackColor.ToArgb(), f.Combo6.BackColor.ToArgb()}
                       f.Command2.PerformClick()
                   End Sub)
         Assert.Equal({False, True}, enabled)
-        Assert.Equal(Color.Blue.ToArgb(), chosen.ToArgb())
+        Assert.Equal(Enumerable.Repeat(Color.Blue.ToArgb(), 3), chosen)
 
         '次の起動：保存された設定を読み直す。色の設定を取り消すと塗りつぶしは外れる
         My.MySettings.Default.Reload()
