@@ -158,7 +158,7 @@ Friend Class mojibox
 		
 		'追加
 		If shtC_count = shtCombo_koumoku + 1 And blnC_flag = False Then
-			Combo5.Items.RemoveAt(0)
+			Combo5.Items.RemoveAt(shtCombo_koumoku)
 			Combo5.Items.Insert(0, strSerch)
 		ElseIf blnC_flag = False Then 
 			Combo5.Items.Insert(0, strSerch)
@@ -189,7 +189,7 @@ Friend Class mojibox
 			
 			'追加
 			If shtC_count = shtCombo_koumoku + 1 And blnC_flag = False Then
-				Combo6.Items.RemoveAt(0)
+				Combo6.Items.RemoveAt(shtCombo_koumoku)
 				Combo6.Items.Insert(0, (strSerch))
 			ElseIf blnC_flag = False Then 
 				Combo6.Items.Insert(0, (strSerch))

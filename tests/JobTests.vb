@@ -137,6 +137,16 @@ Public Class JobTests
         Dim other As New Harness(Jwc, String.Join(vbCrLf, saved).Replace(Caption, "mojibox"))
         other.Start(Sub(f) shown = {f.Text2.Text, CStr(f.Combo5.Items.Count)})
         Assert.Equal({"2", "0"}, shown)
+
+        '履歴が満杯（11 件）のときは、新しい文字が先頭に入り、いちばん古いものが外れる
+        Dim t = Enumerable.Range(1, 11).Reverse().Select(Function(i) "t" & i), u = t.Select(Function(i) i.Replace("t", "u"))
+        Dim full As New Harness(Jwc, String.Join(vbCrLf, saved.Take(12).Concat({"10"}).Concat(t).Concat({"10"}).Concat(u)))
+        full.Start(Sub(f)
+                       f.Combo5.Text = "t12"
+                       f.Combo6.Text = "u12"
+                       f.Command1.PerformClick()
+                   End Sub)
+        Assert.Equal({"10", "t12"}.Concat(t.Take(10)).Concat({"10", "u12"}).Concat(u.Take(10)), full.Lines("mojibox.dat").Skip(12).Select(Function(l) l.Trim()))
     End Sub
 
     <Fact> Sub FillColourIsChosenAndComesBack()
