@@ -1,4 +1,3 @@
-Imports System.Threading
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
 'テスト用：作業フォルダに jwc_temp.txt を置き、プログラム自身の Main から mojibox を起動して、
@@ -33,6 +32,7 @@ Friend Class Harness
                     AddHandler timer.Tick,
                         Sub()
                             For Each dialog In Application.OpenForms.Cast(Of Form)().Where(Function(f) f IsNot main).ToArray()
+                                'Mono の MessageBox のフォームは本文を msgbox_text に持つ
                                 Dim text = dialog.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
                                 If text IsNot Nothing Then Messages.Add(CStr(text.GetValue(dialog)))
                                 Press(dialog, If(text Is Nothing, Answer, "OK"))

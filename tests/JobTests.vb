@@ -1,5 +1,3 @@
-Imports System.Drawing
-
 Public Class JobTests
     'CAD の代わりに置く jwc_temp.txt：グループ A（hs の 11 番目）の縮尺 2、文字種 2 は幅 3・高さ 4・間隔 1
     Friend Const Jwc As String = "hq" & vbCrLf & "hs 1 1 1 1 1 1 1 1 1 1 2 1 1 1 1 1" & vbCrLf & "lgA" & vbCrLf & "ly0" & vbCrLf &
