@@ -514,6 +514,9 @@ Friend Class mojibox
             Loop
         Catch ex As Exception
             MessageBox.Show(ex.Message, Text)
+            ' Nothing can be drawn without jwc_temp.txt, so this ends as a bad first line does.
+            Me.Close()
+            End
 
         Finally
             FileClose()
