@@ -83,7 +83,7 @@ Friend Class mojibox
 			Return 
 		End If
 		
-		Command3.BackColor = System.Drawing.ColorTranslator.FromOle(CInt("&H" & Hex(System.Drawing.ColorTranslator.ToOle(CommonDialog1Color.Color))))
+		Command3.BackColor = CommonDialog1Color.Color
 		Combo5.BackColor = Command3.BackColor
 		
 		If Check4.CheckState = System.Windows.Forms.CheckState.Checked Then
@@ -190,17 +190,17 @@ Friend Class mojibox
 			'追加
 			If shtC_count = shtCombo_koumoku + 1 And blnC_flag = False Then
 				Combo6.Items.RemoveAt(shtCombo_koumoku)
-				Combo6.Items.Insert(0, (strSerch))
+				Combo6.Items.Insert(0, strSerch)
 			ElseIf blnC_flag = False Then 
-				Combo6.Items.Insert(0, (strSerch))
+				Combo6.Items.Insert(0, strSerch)
 				
 			Else
 				If Combo6.Items.Count > 0 Then
 					Combo6.Items.RemoveAt(strSerch_c)
-					Combo6.Items.Insert(0, (strSerch))
+					Combo6.Items.Insert(0, strSerch)
 					
 				Else
-					Combo6.Items.Insert(0, (strSerch))
+					Combo6.Items.Insert(0, strSerch)
 				End If
 			End If
 		End If
@@ -256,9 +256,9 @@ Friend Class mojibox
 		End If
 		
 		' SelectedIndex is 0-based and the command values are 1-based. No selection gives 0.
-		dblCn = Val(CStr(Combo2.SelectedIndex + 1))
-		dblLc = Val(CStr(Combo3.SelectedIndex + 1))
-		dblLt = Val(CStr(Combo4.SelectedIndex + 1))
+		dblCn = Combo2.SelectedIndex + 1
+		dblLc = Combo3.SelectedIndex + 1
+		dblLt = Combo4.SelectedIndex + 1
 		
 		If Check4.CheckState = System.Windows.Forms.CheckState.Checked Then
 			strMozihaba = Trim(Compatibility.VB6.GetItemString(Combo5, Combo5.SelectedIndex + 1) & Compatibility.VB6.GetItemString(Combo6, Combo6.SelectedIndex + 1))
@@ -272,8 +272,8 @@ Friend Class mojibox
 		' scaled by hs and halved. Example: 4 bytes, hcw 2, hcd 0.5, scale 1 gives (8 + 1.5) / 2 =
 		' 4.75. Index 0 of each split array is its tag, so the 1-based font number indexes the
 		' value directly.
-		dblXmozi = ((dblMozisu * Microsoft.VisualBasic.Val(hcw(dblCn))) + ((dblMozisu - 1) * Microsoft.VisualBasic.Val(hcd(Val(CStr(dblCn)))))) * Microsoft.VisualBasic.Val(hs(lgp + 1)) / 2
-		dblYmozi = (Microsoft.VisualBasic.Val(hch(Val(CStr(dblCn)))) * Microsoft.VisualBasic.Val(hs(lgp + 1)))
+		dblXmozi = ((dblMozisu * Microsoft.VisualBasic.Val(hcw(dblCn))) + ((dblMozisu - 1) * Microsoft.VisualBasic.Val(hcd(dblCn)))) * Microsoft.VisualBasic.Val(hs(lgp + 1)) / 2
+		dblYmozi = (Microsoft.VisualBasic.Val(hch(dblCn)) * Microsoft.VisualBasic.Val(hs(lgp + 1)))
 		
 		
         dblX = dblXmozi / 2
@@ -329,8 +329,8 @@ Friend Class mojibox
 		' This rotates counterclockwise about the reference point. Row 6 is left out because it
 		' already carries the angle.
 		For shtK = 1 To 5
-			dblCpx = (dblP2(shtK, 1)) - Me.dblOx 'ﾎﾞｰﾙまでの寸法
-            dblCpy = (dblP2(shtK, 2)) - Me.dblOy 'ﾎﾞｰﾙまでの寸法
+			dblCpx = dblP2(shtK, 1) - Me.dblOx 'ﾎﾞｰﾙまでの寸法
+            dblCpy = dblP2(shtK, 2) - Me.dblOy 'ﾎﾞｰﾙまでの寸法
             dblKp2(shtK, 1) = (System.Math.Cos((dblkaku * dblPai) / 180) * Me.dblCpx) - (Math.Sin((dblkaku * dblPai) / 180) * Me.dblCpy) + Me.dblOx
             dblKp2(shtK, 2) = (System.Math.Sin((dblkaku * dblPai) / 180) * Me.dblCpx) + (Math.Cos((dblkaku * dblPai) / 180) * dblCpy) + Me.dblOy
 		Next 
@@ -388,7 +388,7 @@ Friend Class mojibox
 		
 		
 		Try
-			Dim fileNo As Short = CShort(FreeFile())
+			Dim fileNo As Integer = FreeFile()
 			' Output mode truncates temp.txt on every run.
 			FileOpen(fileNo, strFileName & "temp.txt", OpenMode.Output)
 			Print(fileNo, hbuff.ToString)
@@ -455,8 +455,6 @@ Friend Class mojibox
 	End Sub
 	
 	Private Sub mojibox_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
-		Dim i As Integer
-		
 		' An empty path makes every file name relative to the current directory.
 		strFileName = ""
 		
@@ -465,7 +463,7 @@ Friend Class mojibox
 		
 		'jwc_temp.txtの読み込み（内部処理は無いので、値に含める）
 		Try
-			Dim I0 As Short = CShort(FreeFile())
+			Dim I0 As Integer = FreeFile()
 			FileOpen(I0, strFileName & "jwc_temp.txt", OpenMode.Input)
             strBuff = LineInput(I0)
             ' The first line must be exactly "hq". End stops the whole process, not only this
@@ -510,7 +508,6 @@ Friend Class mojibox
                         ly = Split(strBuff, " ")
 				End Select
 				
-                i = i + 1
             Loop
         Catch ex As Exception
             MessageBox.Show(ex.Message, Text)
@@ -527,9 +524,9 @@ Friend Class mojibox
 		lgp = Mid(lg(0), 3)
 		lgp = Microsoft.VisualBasic.Val("&h" & lgp)
 		' The values read are 1-based, so each index is the value minus one.
-		Combo2.SelectedIndex = CInt(Microsoft.VisualBasic.Val(CStr(dblCn)) - 1)
-		Combo3.SelectedIndex = CInt(Microsoft.VisualBasic.Val(CStr(dblLc)) - 1)
-		Combo4.SelectedIndex = CInt(Microsoft.VisualBasic.Val(CStr(dblLt)) - 1)
+		Combo2.SelectedIndex = CInt(dblCn - 1)
+		Combo3.SelectedIndex = CInt(dblLc - 1)
+		Combo4.SelectedIndex = CInt(dblLt - 1)
 		
 		Load_Setting()
 		Me.Show()
@@ -620,9 +617,7 @@ Friend Class mojibox
 	
 	
 	Private Sub Text4_TextChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Text4.TextChanged
-		Dim result As Boolean
-		
-		result = fTextBoxNumberCheck(Text4)
+		fTextBoxNumberCheck(Text4)
 		
 	End Sub
 	
