@@ -272,22 +272,22 @@ Friend Class mojibox
 		' scaled by hs and halved. Example: 4 bytes, hcw 2, hcd 0.5, scale 1 gives (8 + 1.5) / 2 =
 		' 4.75. Index 0 of each split array is its tag, so the 1-based font number indexes the
 		' value directly.
-		dblXmozi = ((dblMozisu * Microsoft.VisualBasic.Val(hcw(dblCn))) + ((dblMozisu - 1) * Microsoft.VisualBasic.Val(hcd(dblCn)))) * Microsoft.VisualBasic.Val(hs(lgp + 1)) / 2
-		dblYmozi = (Microsoft.VisualBasic.Val(hch(dblCn)) * Microsoft.VisualBasic.Val(hs(lgp + 1)))
+		dblXmozi = ((dblMozisu * Val(hcw(dblCn))) + ((dblMozisu - 1) * Val(hcd(dblCn)))) * Val(hs(lgp + 1)) / 2
+		dblYmozi = (Val(hch(dblCn)) * Val(hs(lgp + 1)))
 		
 		
         dblX = dblXmozi / 2
-        dblY = Me.dblYmozi / 2        
+        dblY = dblYmozi / 2
 		
 		' Rows 1 to 4 of the frame lie around the point hp1(3), hp1(4): half the text extent plus
 		' the W or H margin, scaled by hs.
-		dblP1(1) = Microsoft.VisualBasic.Val(hp1(3)) - Me.dblX - Me.dblW * Microsoft.VisualBasic.Val(hs(lgp + 1))
-		dblP1(2) = Microsoft.VisualBasic.Val(hp1(4)) - Me.dblY - Me.dblH * Microsoft.VisualBasic.Val(hs(lgp + 1))
-		dblP1(3) = Microsoft.VisualBasic.Val(hp1(3)) + Me.dblX + Me.dblW * Microsoft.VisualBasic.Val(hs(lgp + 1))
-		dblP1(4) = Microsoft.VisualBasic.Val(hp1(4)) + Me.dblY + Me.dblH * Microsoft.VisualBasic.Val(hs(lgp + 1))
+		dblP1(1) = Val(hp1(3)) - dblX - dblW * Val(hs(lgp + 1))
+		dblP1(2) = Val(hp1(4)) - dblY - dblH * Val(hs(lgp + 1))
+		dblP1(3) = Val(hp1(3)) + dblX + dblW * Val(hs(lgp + 1))
+		dblP1(4) = Val(hp1(4)) + dblY + dblH * Val(hs(lgp + 1))
 		
-		dblP1(5) = Microsoft.VisualBasic.Val(hp1(3)) - Me.dblX
-		dblP1(6) = Microsoft.VisualBasic.Val(hp1(4)) - Me.dblY
+		dblP1(5) = Val(hp1(3)) - dblX
+		dblP1(6) = Val(hp1(4)) - dblY
 		
 		' Corners run (x1,y1), (x1,y2), (x2,y2), (x2,y1). The outline segments and the solid both
 		' depend on this order. Row 5 is the text start point.
@@ -302,10 +302,10 @@ Friend Class mojibox
 		dblP2(5, 1) = dblP1(5)
 		dblP2(5, 2) = dblP1(6)
 		
-		dblP1(7) = Me.dblXmozi * 10
+		dblP1(7) = dblXmozi * 10
 		' Row 6 is a direction, not a point. Example: 30 degrees with dblXmozi 4.75 gives (47.5,
 		' 27.42).
-		dblP1(8) = Me.dblXmozi * 10 * System.Math.Tan((dblkaku * dblPai) / 180)
+		dblP1(8) = dblXmozi * 10 * System.Math.Tan((dblkaku * dblPai) / 180)
 		
 		dblP2(6, 1) = dblP1(7)
 		dblP2(6, 2) = dblP1(8)
@@ -313,26 +313,26 @@ Friend Class mojibox
 		' Tan has no finite value at 90 and 270, so a vertical vector is set directly.
 		If dblkaku = 90 Then
 			dblP2(6, 1) = 0
-			dblP2(6, 2) = Me.dblXmozi * 10
+			dblP2(6, 2) = dblXmozi * 10
 		ElseIf dblkaku = 270 Then 
 			dblP2(6, 1) = 0
-			dblP2(6, 2) = -Me.dblXmozi * 10
+			dblP2(6, 2) = -dblXmozi * 10
 		ElseIf dblkaku > 90 And dblkaku < 270 Then
 			' Between them the vector built from Tan points the opposite way, so it is turned round.
 			dblP2(6, 1) = -dblP2(6, 1)
 			dblP2(6, 2) = -dblP2(6, 2)
 		End If
 		
-		dblOx = Microsoft.VisualBasic.Val(hp1(3))
-		dblOy = Microsoft.VisualBasic.Val(hp1(4))
+		dblOx = Val(hp1(3))
+		dblOy = Val(hp1(4))
 		
 		' This rotates counterclockwise about the reference point. Row 6 is left out because it
 		' already carries the angle.
 		For shtK = 1 To 5
-			dblCpx = dblP2(shtK, 1) - Me.dblOx 'ﾎﾞｰﾙまでの寸法
-            dblCpy = dblP2(shtK, 2) - Me.dblOy 'ﾎﾞｰﾙまでの寸法
-            dblKp2(shtK, 1) = (System.Math.Cos((dblkaku * dblPai) / 180) * Me.dblCpx) - (Math.Sin((dblkaku * dblPai) / 180) * Me.dblCpy) + Me.dblOx
-            dblKp2(shtK, 2) = (System.Math.Sin((dblkaku * dblPai) / 180) * Me.dblCpx) + (Math.Cos((dblkaku * dblPai) / 180) * dblCpy) + Me.dblOy
+			dblCpx = dblP2(shtK, 1) - dblOx 'ﾎﾞｰﾙまでの寸法
+            dblCpy = dblP2(shtK, 2) - dblOy 'ﾎﾞｰﾙまでの寸法
+            dblKp2(shtK, 1) = (System.Math.Cos((dblkaku * dblPai) / 180) * dblCpx) - (Math.Sin((dblkaku * dblPai) / 180) * dblCpy) + dblOx
+            dblKp2(shtK, 2) = (System.Math.Sin((dblkaku * dblPai) / 180) * dblCpx) + (Math.Cos((dblkaku * dblPai) / 180) * dblCpy) + dblOy
 		Next 
 		
         For shtS = 1 To 5
@@ -522,7 +522,7 @@ Friend Class mojibox
 		' This takes the hex digits after "lg" in the first token, e.g. "lgA" gives 10, so hs(11)
 		' is used.
 		lgp = Mid(lg(0), 3)
-		lgp = Microsoft.VisualBasic.Val("&h" & lgp)
+		lgp = Val("&h" & lgp)
 		' The values read are 1-based, so each index is the value minus one.
 		Combo2.SelectedIndex = CInt(dblCn - 1)
 		Combo3.SelectedIndex = CInt(dblLc - 1)
@@ -581,7 +581,7 @@ Friend Class mojibox
             Check4.CheckState = CShort(strDum)
 			
 			strDum = LineInput(I)
-			strRoad_Max = CStr(Microsoft.VisualBasic.Val(strDum))
+			strRoad_Max = CStr(Val(strDum))
 			
             ' The bound is inclusive and strCom_count holds indices 0 to 14, so at most 15 saved
             ' entries fit.
@@ -592,7 +592,7 @@ Friend Class mojibox
 			Next shtRoad_count
 			
 			strDum = LineInput(I)
-			strRoad_Max = CStr(Microsoft.VisualBasic.Val(strDum))
+			strRoad_Max = CStr(Val(strDum))
 			
             For shtRoad_count = 0 To CInt(strRoad_Max)
                 strDum = LineInput(I)
