@@ -133,7 +133,7 @@ Friend Class mojibox
 	Private Sub Command1_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Command1.Click
 		Dim i As Short
 		
-		dblPai = 3.141592653589793 '180
+		dblPai = Math.PI '180
 		
 		shtCombo_koumoku = 10
 		strSerch = LTrim(Combo5.Text)
