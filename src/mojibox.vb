@@ -9,9 +9,9 @@ Friend Class mojibox
     Private strRoad_Max As String
     Private shtRoad_count As Short
     Private strSerch As String
-    Private strSerch_c As Short
-    Private strCom_count(14) As String
-    Private strCom_count_1(14) As String
+    Private shtSerch_c As Short
+    Private strCom_saved(14) As String
+    Private strCom_saved_1(14) As String
     Private hcw As Object
     Private hcd As Object
     Private dblCb As Double
@@ -147,12 +147,12 @@ Friend Class mojibox
 		'コンボに適用
 		shtC_count = CShort(Combo5.Items.Count)
 		blnC_flag = False
-		' Matches are looked up in strCom_count, which Load_Setting filled at startup, not in the
+		' Matches are looked up in strCom_saved, which Load_Setting filled at startup, not in the
 		' live combo items.
 		For i = 0 To shtC_count
-			If strSerch = strCom_count(i) Then
+			If strSerch = strCom_saved(i) Then
 				blnC_flag = True
-				strSerch_c = i
+				shtSerch_c = i
 			End If
 		Next 
 		
@@ -165,7 +165,7 @@ Friend Class mojibox
 			
 		Else
 			' An existing entry is moved to the top rather than duplicated.
-			Combo5.Items.RemoveAt(strSerch_c)
+			Combo5.Items.RemoveAt(shtSerch_c)
 			Combo5.Items.Insert(0, strSerch)
 		End If
 		
@@ -181,9 +181,9 @@ Friend Class mojibox
 			shtC_count = CShort(Combo6.Items.Count)
 			blnC_flag = False
 			For i = 0 To shtC_count
-				If strSerch = strCom_count_1(i) Then
+				If strSerch = strCom_saved_1(i) Then
 					blnC_flag = True
-					strSerch_c = i
+					shtSerch_c = i
 				End If
 			Next 
 			
@@ -196,7 +196,7 @@ Friend Class mojibox
 				
 			Else
 				If Combo6.Items.Count > 0 Then
-					Combo6.Items.RemoveAt(strSerch_c)
+					Combo6.Items.RemoveAt(shtSerch_c)
 					Combo6.Items.Insert(0, strSerch)
 					
 				Else
@@ -583,12 +583,12 @@ Friend Class mojibox
 			strDum = LineInput(I)
 			strRoad_Max = CStr(Val(strDum))
 			
-            ' The bound is inclusive and strCom_count holds indices 0 to 14, so at most 15 saved
+            ' The bound is inclusive and strCom_saved holds indices 0 to 14, so at most 15 saved
             ' entries fit.
             For shtRoad_count = 0 To CInt(strRoad_Max)
                 strDum = LineInput(I)
 				Combo5.Items.Add(strDum)
-				strCom_count(shtRoad_count) = strDum
+				strCom_saved(shtRoad_count) = strDum
 			Next shtRoad_count
 			
 			strDum = LineInput(I)
@@ -597,7 +597,7 @@ Friend Class mojibox
             For shtRoad_count = 0 To CInt(strRoad_Max)
                 strDum = LineInput(I)
 				Combo6.Items.Add(strDum)
-                strCom_count_1(shtRoad_count) = strDum
+                strCom_saved_1(shtRoad_count) = strDum
 			Next shtRoad_count
 		Catch ex As Exception
 			MessageBox.Show(ex.Message, Text)
